@@ -21,7 +21,7 @@ Partial Public Class Main
     ''' </summary>
     Private Sub ParseSoundKeys(ByVal rk As RegistryKey)
         For Each item As String In rk.GetSubKeyNames
-            If item = ".Current" Or item = ".Modified" Then
+            If String.Compare(item, ".Current", True) = 0 Or String.Compare(item, ".Modified", True) = 0 Then
                 Dim cur As RegistryKey = rk.OpenSubKey(item)
                 If cur IsNot Nothing Then
                     Dim val = TryCast(cur.GetValue(""), String)
@@ -60,19 +60,19 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub Label6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label6.Click
         regcleaner.Show()
     End Sub
 
-    Private Sub Label5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label5.Click
         Scandetails.Show()
     End Sub
 
-    Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label4.Click
         Scandetails.Show()
     End Sub
 
-    Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
         Try
             ' An empty or unparsable protime throws here, and the catch leaves everything
             ' unchanged.

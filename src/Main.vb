@@ -114,7 +114,7 @@ Partial Public Class Main
     End Sub
 #End Region
 
-    Private Sub CloseToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CloseToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseToolStripMenuItem.Click
         Dim exitt As MsgBoxResult
         ' Asks for confirmation before Application.Exit closes all forms.
         exitt = MsgBox("Are you Sure?", MsgBoxStyle.YesNo, "Are you Sure?")
@@ -123,7 +123,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub OpenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
         ' Restores the window from the tray by putting it back in the taskbar.
         Me.ShowInTaskbar = True
         Me.Show()
@@ -172,7 +172,7 @@ Partial Public Class Main
     ''' The label stays disabled until checkupdate re-enables it. Every path in checkupdate does so,
     ''' except a successful update start, which exits the app.
     ''' </summary>
-    Private Sub Label36_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label36_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label36.Click
         Label36.Text = "Checking"
         Label36.Enabled = False
         ' The check runs on a background thread so the download does not block the window, and it
@@ -186,7 +186,7 @@ Partial Public Class Main
     ''' A DarkGray ForeColor marks the selected tab. The MouseLeave handlers test for it to keep the
     ''' selected tab's bold font, which this label already has from MouseEnter.
     ''' </summary>
-    Private Sub Label12_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label12.Click
         Label12.ForeColor = Color.DarkGray
         Label9.ForeColor = Color.WhiteSmoke
         Label2.ForeColor = Color.WhiteSmoke
@@ -207,10 +207,10 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub Label12_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label12_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label12.MouseEnter
         Label12.Font = New Font("Segoe UI", 12, FontStyle.Bold)
     End Sub
-    Private Sub Label12_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label12_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label12.MouseLeave
         ' The selected tab keeps its bold font when the mouse leaves.
         If Label12.ForeColor = Color.DarkGray Then
             Exit Sub
@@ -220,7 +220,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub Label9_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label9.Click
         Label12.ForeColor = Color.WhiteSmoke
         Label9.ForeColor = Color.DarkGray
         Label2.ForeColor = Color.WhiteSmoke
@@ -235,11 +235,11 @@ Partial Public Class Main
         toolboxtab.BringToFront()
     End Sub
 
-    Private Sub Label9_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label9_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label9.MouseEnter
         Label9.Font = New Font("Segoe UI", 12, FontStyle.Bold)
     End Sub
 
-    Private Sub Label9_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label9_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label9.MouseLeave
         If Label9.ForeColor = Color.DarkGray Then
             Exit Sub
         Else
@@ -247,7 +247,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub Label2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label2.Click
         Label12.ForeColor = Color.WhiteSmoke
         Label9.ForeColor = Color.WhiteSmoke
         Label2.ForeColor = Color.DarkGray
@@ -262,11 +262,11 @@ Partial Public Class Main
         restoretab.BringToFront()
     End Sub
 
-    Private Sub Label2_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label2_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label2.MouseEnter
         Label2.Font = New Font("Segoe UI", 12, FontStyle.Bold)
     End Sub
 
-    Private Sub Label2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label2.MouseLeave
         If Label2.ForeColor = Color.DarkGray Then
             Exit Sub
         Else
@@ -274,35 +274,35 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub Label14_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label14_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label14.Click
         settings.Show()
     End Sub
 
-    Private Sub Label14_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label14_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label14.MouseEnter
         Label14.ForeColor = Color.FromArgb(28, 147, 64)
     End Sub
-    Private Sub Label14_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label14_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label14.MouseLeave
         Label14.ForeColor = Color.WhiteSmoke
     End Sub
 
-    Private Sub Label36_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label36_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label36.MouseEnter
         Label36.ForeColor = Color.FromArgb(28, 147, 64)
     End Sub
 
-    Private Sub Label36_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label36_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label36.MouseLeave
         Label36.ForeColor = Color.WhiteSmoke
     End Sub
 
-    Private Sub NotifyIcon1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub NotifyIcon1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick
         Me.ShowInTaskbar = True
         Me.Show()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Close()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.WindowState = FormWindowState.Minimized
     End Sub
 #End Region
@@ -364,7 +364,7 @@ Partial Public Class Main
     ''' DelHistory, DelRecent and DelCookies share a single Try, so if DelHistory throws, the other
     ''' two are skipped on that tick.
     ''' </summary>
-    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         Try
             cleanerengine.DelHistory()
             cleanerengine.DelRecent()
@@ -388,7 +388,7 @@ Partial Public Class Main
         End If
         If My.Settings.opera = True Then
             Try
-                File.Delete(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\Opera Software\Opera Stable")
+                Directory.Delete(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\Opera Software\Opera Stable", True)
             Catch ex As Exception
 
             End Try
@@ -397,7 +397,7 @@ Partial Public Class Main
     End Sub
 
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         If lvSystemRestorePoints.SelectedItems.Count > 0 Then
             For Each item As ListViewItem In lvSystemRestorePoints.SelectedItems
                 Try
@@ -423,7 +423,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub lvSystemRestorePoints_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lvSystemRestorePoints_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lvSystemRestorePoints.MouseDoubleClick
         If lvSystemRestorePoints.SelectedItems.Count > 0 Then
             ' Any selection opens the Windows restore wizard. Which item is selected is not passed
             ' to it.
@@ -431,7 +431,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Try
             Dim myObject
             myObject = GetObject("winmgmts:{impersonationLevel=impersonate}!root/default:SystemRestore")
@@ -453,11 +453,11 @@ Partial Public Class Main
 
 #Region "sysinfo"
 
-    Private Sub Label33_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label33_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label33.Click
         Sysinfo.Show()
     End Sub
 
-    Private Sub PictureBox15_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox15_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox15.Click
         Sysinfo.Show()
     End Sub
 
@@ -465,38 +465,38 @@ Partial Public Class Main
     ''' The label, picture box and panel share the same hover colours, so hovering any of them
     ''' highlights the whole Panel20 tile.
     ''' </summary>
-    Private Sub Label33_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label33_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label33.MouseEnter
         Panel20.BackColor = Color.FromArgb(10, 10, 10)
     End Sub
 
-    Private Sub Label33_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label33_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label33.MouseLeave
         Panel20.BackColor = Color.FromArgb(30, 30, 30)
     End Sub
 
-    Private Sub PictureBox15_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox15_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox15.MouseEnter
         Panel20.BackColor = Color.FromArgb(10, 10, 10)
     End Sub
 
-    Private Sub PictureBox15_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox15_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox15.MouseLeave
         Panel20.BackColor = Color.FromArgb(30, 30, 30)
     End Sub
 
-    Private Sub Panel20_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Panel20_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel20.Click
         Sysinfo.Show()
     End Sub
 
-    Private Sub Panel20_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Panel20_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel20.MouseEnter
         Panel20.BackColor = Color.FromArgb(10, 10, 10)
     End Sub
 
-    Private Sub Panel20_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Panel20_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel20.MouseLeave
         Panel20.BackColor = Color.FromArgb(30, 30, 30)
     End Sub
 
 #End Region
 
 #Region "shortcleaner"
-    Private Sub Label27_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label27_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label27.Click
         ' Errors from opening the shortcut cleaner window are shown as a generic message and do
         ' not propagate.
         Try
@@ -506,7 +506,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub PictureBox8_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
         Try
             shortcleaner.Show()
         Catch ex As Exception
@@ -514,23 +514,23 @@ Partial Public Class Main
         End Try
     End Sub
     'mah labelz
-    Private Sub Label27_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label27_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label27.MouseEnter
         Panel13.BackColor = Color.FromArgb(10, 10, 10)
     End Sub
 
-    Private Sub Label27_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label27_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label27.MouseLeave
         Panel13.BackColor = Color.FromArgb(30, 30, 30)
     End Sub
 
-    Private Sub PictureBox8_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox8_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.MouseEnter
         Panel13.BackColor = Color.FromArgb(10, 10, 10)
     End Sub
 
-    Private Sub PictureBox8_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox8_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.MouseLeave
         Panel13.BackColor = Color.FromArgb(30, 30, 30)
     End Sub
     'mah panel
-    Private Sub panel13_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub panel13_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles panel13.Click
         Try
             shortcleaner.Show()
         Catch ex As Exception
@@ -538,12 +538,100 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub panel13_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub panel13_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles panel13.MouseEnter
         Panel13.BackColor = Color.FromArgb(10, 10, 10)
     End Sub
 
-    Private Sub panel13_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub panel13_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles panel13.MouseLeave
         Panel13.BackColor = Color.FromArgb(30, 30, 30)
+    End Sub
+#End Region
+
+#Region "Start and scan"
+    Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            ListPoints()
+        Catch ex As Exception
+
+        End Try
+        If My.Settings.pro = True Then
+            Label20.Text = "You are using PRO version"
+            Button3.Text = "Manage License"
+            Timer4.Start()
+            If My.Settings.shield = True Then
+                Timer3.Start()
+            End If
+            If My.Settings.autou = True Then
+                Label36_Click(Me, EventArgs.Empty)
+            End If
+        End If
+        If My.Settings.autos = True Then
+            Button4_Click(Me, EventArgs.Empty)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Closing the window by the user puts it in the tray; Application.Exit still closes it.
+    ''' </summary>
+    Private Sub Main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+            Me.ShowInTaskbar = False
+        End If
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        If My.Settings.pro = True Then
+            managelicense.Show()
+        End If
+    End Sub
+
+    Private Sub Panel14_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel14.Click, Label28.Click
+        Uninstaler.Show()
+    End Sub
+
+    ''' <summary>
+    ''' The scan runs on a background thread; privacyclean and sounds share one Try, so an
+    ''' exception ends the whole scan with what was found so far.
+    ''' </summary>
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        isscanning = True
+        scannertab.BringToFront()
+        Label4.Text = "Scanning..."
+        Label6.Text = ""
+        lvprivacyitems.Items.Clear()
+        regcleaner.List.Items.Clear()
+        problems = 0
+        Dim t = New System.Threading.Thread(
+            Sub()
+                Try
+                    privacyclean()
+                    sounds()
+                Catch ex As Exception
+
+                End Try
+                Invoke(Sub()
+                           isscanning = False
+                           Label4.Text = lvprivacyitems.Items.Count & " privacy items found"
+                           Label6.Text = problems & " registry problems"
+                           My.Settings.lasts = Date.Now.ToString()
+                       End Sub)
+            End Sub)
+        t.IsBackground = True
+        t.Start()
+    End Sub
+
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        For Each li As ListViewItem In lvprivacyitems.CheckedItems.Cast(Of ListViewItem).ToArray()
+            Try
+                File.Delete(li.Text)
+                lvprivacyitems.Items.Remove(li)
+            Catch ex As Exception
+
+            End Try
+        Next
+        Label4.Text = lvprivacyitems.Items.Count & " privacy items found"
     End Sub
 #End Region
 End Class

@@ -245,7 +245,7 @@ Public Class Uninstaler
                 If InstallDate = "" Then
                     InstallDate = "-"
                 Else
-                    InstallDate = InstallDate.Substring(6, 2) & "-" & InstallDate.Substring(2, 2) & "-" & InstallDate.Substring(0, 4)
+                    InstallDate = InstallDate.Substring(6, 2) & "-" & InstallDate.Substring(4, 2) & "-" & InstallDate.Substring(0, 4)
                 End If
             End If
             ' Entries named like updates and service packs are skipped entirely.
@@ -376,7 +376,7 @@ Public Class Uninstaler
                 If InstallDate = "" Then
                     InstallDate = "-"
                 Else
-                    InstallDate = InstallDate.Substring(6, 2) & "-" & InstallDate.Substring(2, 2) & "-" & InstallDate.Substring(0, 4)
+                    InstallDate = InstallDate.Substring(6, 2) & "-" & InstallDate.Substring(4, 2) & "-" & InstallDate.Substring(0, 4)
                 End If
             End If
             If DisplayName.StartsWith("Security Update") Or DisplayName.StartsWith("Update for Microsoft") Or DisplayName.StartsWith("Service Pack") Then
