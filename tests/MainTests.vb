@@ -25,6 +25,11 @@ Public Class MainTests
                    Assert.Equal("Manage License", pro.Button3.Text)
                    Assert.True(pro.Timer4.Enabled)
                    Assert.True(pro.Timer3.Enabled)
+
+                   ' With autos on, the scan starts with the window.
+                   Dim scanning = UI.Start(Sub() UI.Settings.autos = True)
+                   Assert.Equal(0, scanning.Controls.GetChildIndex(scanning.scannertab))
+                   Assert.True(UI.WaitFor(Function() scanning.Label4.Text <> "Scanning..."))
                End Sub)
     End Sub
 
