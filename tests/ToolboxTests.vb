@@ -19,15 +19,18 @@ Public Class ToolboxTests
     End Sub
 
     ''' <summary>
-    ''' A shell link whose LinkInfo holds the target as its local base path, as Windows writes it.
+    ''' A shell link whose LinkInfo holds the target as its local base path, on a volume labelled
+    ''' "Windows", as Windows writes it.
     ''' </summary>
     Private Shared Sub Link(ByVal path As String, ByVal target As String)
         Dim info As New List(Of Byte)
         Dim basePath = Text.Encoding.Default.GetBytes(target & vbNullChar)
-        For Each field In {28 + 17 + basePath.Length + 1, 28, 1, 28, 28 + 17, 0, 28 + 17 + basePath.Length, 17, 3, 0, 16}
+        Dim label = Text.Encoding.Default.GetBytes("Windows" & vbNullChar)
+        Dim volumeId = 16 + label.Length
+        For Each field In {28 + volumeId + basePath.Length + 1, 28, 1, 28, 28 + volumeId, 0, 28 + volumeId + basePath.Length, volumeId, 3, 0, 16}
             info.AddRange(BitConverter.GetBytes(field))
         Next
-        info.Add(0)
+        info.AddRange(label)
         info.AddRange(basePath)
         info.Add(0)
         Dim header(75) As Byte

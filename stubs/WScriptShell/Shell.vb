@@ -28,7 +28,7 @@ Namespace WScript
             End If
             ' HasLinkInfo (flag 2), and in it VolumeIDAndLocalBasePath (flag 1).
             If (flags And 2) <> 0 AndAlso (BitConverter.ToInt32(b, pos + 8) And 1) <> 0 Then
-                TargetPath = Text(b, pos + BitConverter.ToInt32(b, pos + 16)) & Text(b, pos + BitConverter.ToInt32(b, pos + 28))
+                TargetPath = Text(b, pos + BitConverter.ToInt32(b, pos + 16)) & Text(b, pos + BitConverter.ToInt32(b, pos + 24))
             End If
         End Sub
 
