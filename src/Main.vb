@@ -576,8 +576,8 @@ Partial Public Class Main
     Private Sub Main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
-            Me.Hide()
             Me.ShowInTaskbar = False
+            Me.Hide()
         End If
     End Sub
 

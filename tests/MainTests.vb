@@ -82,10 +82,13 @@ Public Class MainTests
                    Assert.Equal("Are you Sure?", reply())
                    Assert.False(main.IsDisposed)
 
+                   ' The tray icon goes with the window; left to its finalizer, it fails Mono's shutdown.
+                   Dim iconGone = False
+                   AddHandler main.NotifyIcon1.Disposed, Sub() iconGone = True
                    reply = UI.Answer(DialogResult.Yes)
                    main.CloseToolStripMenuItem.PerformClick()
                    Assert.Equal("Are you Sure?", reply())
-                   Assert.True(UI.WaitFor(Function() Not main.Visible))
+                   Assert.True(UI.WaitFor(Function() Not main.Visible AndAlso iconGone))
                End Sub)
     End Sub
 
