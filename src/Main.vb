@@ -153,7 +153,7 @@ Partial Public Class Main
                         ' here.
                         Process.Start(Application.StartupPath & "\xvirusupdate.exe")
                         My.Settings.Save()
-                        Application.Exit()
+                        Invoke(Sub() Application.Exit())
                     Catch ex As Exception
                         Invoke(Sub() Label36.Enabled = True)
                         Invoke(Sub() Label36.Text = "Check for updates")
