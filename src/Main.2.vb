@@ -34,12 +34,14 @@ Partial Public Class Main
                         ' can run off that thread.
                         Me.Invoke(Sub() regcleaner.List.Items.Add(lvi))
                     End If
+                    cur.Close()
                 End If
             Else
                 If Not String.IsNullOrEmpty(item) Then
                     Dim sk As RegistryKey = rk.OpenSubKey(item)
                     If sk IsNot Nothing Then
                         ParseSoundKeys(sk)
+                        sk.Close()
                     End If
                 End If
             End If

@@ -406,6 +406,7 @@ Partial Public Class Main
                     ' and the loop moves on to the next selected item.
                     rp = CInt(item.Text)
                     Dim aa As Integer = SRRemoveRestorePoint(rp)
+                    If aa <> 0 Then Throw New ComponentModel.Win32Exception(aa)
                     MsgBox("Selected Restore Point was removed!", MsgBoxStyle.Information)
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical)

@@ -23,6 +23,12 @@ Public Class Uninstaler
     ''' </summary>
     Dim RegPath2 As String = "SOFTWARE\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall"
     Dim ListVItem As ListViewItem
+    ''' <summary>
+    ''' An uninstall command's program and arguments: the program is a quoted path, or a path up to
+    ''' its extension, or else the whole command.
+    ''' </summary>
+    Dim CommandParts As New Regex("^(?:""(?<file>[^""]*)""|(?<file>[^""]+?\.\w{3})(?=\s|$)|(?<file>.*))\s*(?<args>.*)$")
+    Dim UninstallCommand As String
     Dim checkfile As String
 
     Dim drag As Boolean
@@ -62,7 +68,7 @@ Public Class Uninstaler
                 ' swallowed, so the uninstalls go ahead without one.
                 Dim obj = GetObject("winmgmts:\\.\root\default:Systemrestore")
                 If Not obj Is Nothing Then
-                    If obj.CreateRestorePoint("telvevik uninstaller point", 0, 100) = 0 Then
+                    If obj.CreateRestorePoint("telvevik uninstaller point", 1, 100) = 0 Then
                     End If
                 End If
             Catch ex As Exception
@@ -70,7 +76,9 @@ Public Class Uninstaler
             For Each lvi As ListViewItem In ListView1.CheckedItems
                 Dim uninstallProcess As New System.Diagnostics.Process
                 Dim uninstallInfo As New ProcessStartInfo
-                uninstallInfo.FileName = (lvi.SubItems(5).Text)
+                Dim command = CommandParts.Match(lvi.SubItems(5).Text)
+                uninstallInfo.FileName = command.Groups("file").Value
+                uninstallInfo.Arguments = command.Groups("args").Value
                 uninstallProcess.StartInfo = uninstallInfo
                 uninstallProcess.Start()
                 ' Uninstallers run one at a time, and the window does not respond until each one
@@ -98,14 +106,16 @@ Public Class Uninstaler
             Try
                 Dim obj = GetObject("winmgmts:\\.\root\default:Systemrestore")
                 If Not obj Is Nothing Then
-                    If obj.CreateRestorePoint("telvevik uninstall", 0, 100) = 0 Then
+                    If obj.CreateRestorePoint("telvevik uninstall", 1, 100) = 0 Then
                     End If
                 End If
             Catch ex As Exception
             End Try
             Dim uninstallProcess As New System.Diagnostics.Process
             Dim uninstallInfo As New ProcessStartInfo
-            uninstallInfo.FileName = (ListView1.SelectedItems(0).SubItems(5).Text)
+            Dim command = CommandParts.Match(ListView1.SelectedItems(0).SubItems(5).Text)
+            uninstallInfo.FileName = command.Groups("file").Value
+            uninstallInfo.Arguments = command.Groups("args").Value
             uninstallProcess.StartInfo = uninstallInfo
             uninstallProcess.Start()
             uninstallProcess.WaitForExit()
@@ -123,8 +133,8 @@ Public Class Uninstaler
     End Sub
     Private Sub SearchOnlineToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchOnlineToolStripMenuItem.Click
         If ListView1.SelectedItems.Count > 0 Then
-            ' The first column's text is appended to the query as it stands.
-            Process.Start("https://www.google.pt/search?q=" & ListView1.SelectedItems(0).SubItems(0).Text)
+            ' The first column's text is escaped and appended to the query.
+            Process.Start("https://www.google.pt/search?q=" & Uri.EscapeDataString(ListView1.SelectedItems(0).SubItems(0).Text))
         End If
     End Sub
     Private Sub unin1()
@@ -134,9 +144,14 @@ Public Class Uninstaler
         ListVItem = New ListViewItem
         RegKey = Registry.LocalMachine.OpenSubKey(RegPath, False)
         For Each sk As String In RegKey.GetSubKeyNames
+            ' Closes the list's key on the first pass and the previous entry's key after it. A
+            ' key that fails to open leaves no name, so the previous entry is not listed again.
+            RegKey.Close()
+            DisplayName = String.Empty
             RegKey = Registry.LocalMachine.OpenSubKey(RegPath & "\" & sk, False)
             DisplayName = RegKey.GetValue("DisplayName", String.Empty).ToString
             Unistall = RegKey.GetValue("UnInstallString", String.Empty).ToString
+            UninstallCommand = Unistall
             UnwantedFiles = RegKey.GetValue("SystemComponent", String.Empty).ToString
             If Unistall.Length > 0 Then
                 ' A string containing a brace is not read as a file path. The icon comes from
@@ -161,7 +176,7 @@ Public Class Uninstaler
                             ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(Unistall))
                         End If
                     Else
-                        Unistall = Unistall.Substring(0, Unistall.IndexOf(".") + 4).Trim(""""c)
+                        Unistall = CommandParts.Match(Unistall).Groups("file").Value
                         If File.Exists(Unistall) Then
                             ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(Unistall))
                         End If
@@ -216,6 +231,7 @@ Public Class Uninstaler
                     IconHwnd = SafeNativeMethods.ExtractIcon(0, x, i)
                     Dim i2 As Icon = System.Drawing.Icon.FromHandle(IconHwnd)
                     ImageList1.Images.Add(DisplayName, i2.ToBitmap)
+                    SafeNativeMethods.DestroyIcon(IconHwnd)
                 End If
             End If
             Dim EstimatedSize As String
@@ -232,15 +248,15 @@ Public Class Uninstaler
                 EstimatedSize = "-"
             End If
             Dim DisplayVersion As String
-            DisplayVersion = RegKey.GetValue("DisplayVersion").ToString   'Version Program
+            DisplayVersion = RegKey.GetValue("DisplayVersion", "-").ToString   'Version Program
             ' Versions starting with "c" in either case show as "-".
             If DisplayVersion.ToLower.StartsWith("c") Then
                 DisplayVersion = "-"
             End If
             Dim InstallDate As String
-            InstallDate = RegKey.GetValue("InstallDate").ToString   'Install Date Program
-            ' Reformatted only when the value exists and is non-empty. An empty value shows as
-            ' "-".
+            InstallDate = RegKey.GetValue("InstallDate", "-").ToString   'Install Date Program
+            ' Reformatted only when the value exists and is non-empty. An empty or absent value
+            ' shows as "-".
             If Not RegKey.GetValue("InstallDate") Is Nothing Then
                 If InstallDate = "" Then
                     InstallDate = "-"
@@ -265,12 +281,13 @@ Public Class Uninstaler
                         ListVItem.SubItems.Add(InstallDate)
                         ' Must stay the sixth subitem. The uninstall handlers read SubItems(5),
                         ' the zero-width "unin" column.
-                        ListVItem.SubItems.Add(Unistall)
+                        ListVItem.SubItems.Add(UninstallCommand)
                         RegKey.Close()
                     End If
                 End If
             End If
         Next
+        RegKey.Close()
     End Sub
     ''' <summary>
     ''' Same scan as unin1 but over RegPath2. Changes to one belong in both.
@@ -280,9 +297,14 @@ Public Class Uninstaler
         ListVItem = New ListViewItem
         RegKey = Registry.LocalMachine.OpenSubKey(RegPath2, False)
         For Each sk As String In RegKey.GetSubKeyNames
+            ' Closes the list's key on the first pass and the previous entry's key after it. A
+            ' key that fails to open leaves no name, so the previous entry is not listed again.
+            RegKey.Close()
+            DisplayName = String.Empty
             RegKey = Registry.LocalMachine.OpenSubKey(RegPath2 & "\" & sk, False)
             DisplayName = RegKey.GetValue("DisplayName", String.Empty).ToString
             Unistall = RegKey.GetValue("UnInstallString", String.Empty).ToString
+            UninstallCommand = Unistall
             UnwantedFiles = RegKey.GetValue("SystemComponent", String.Empty).ToString
             If Unistall.Length > 0 Then
                 If Not Unistall.Contains("{") Then
@@ -302,7 +324,7 @@ Public Class Uninstaler
                             ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(Unistall))
                         End If
                     Else
-                        Unistall = Unistall.Substring(0, Unistall.IndexOf(".") + 4).Trim(""""c)
+                        Unistall = CommandParts.Match(Unistall).Groups("file").Value
                         If File.Exists(Unistall) Then
                             ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(Unistall))
                         End If
@@ -352,6 +374,7 @@ Public Class Uninstaler
                     IconHwnd = SafeNativeMethods.ExtractIcon(0, x, i)
                     Dim i2 As Icon = System.Drawing.Icon.FromHandle(IconHwnd)
                     ImageList1.Images.Add(DisplayName, i2.ToBitmap)
+                    SafeNativeMethods.DestroyIcon(IconHwnd)
                 End If
             End If
             Dim EstimatedSize As String
@@ -366,12 +389,12 @@ Public Class Uninstaler
                 EstimatedSize = "-"
             End If
             Dim DisplayVersion As String
-            DisplayVersion = RegKey.GetValue("DisplayVersion").ToString   'Version Program
+            DisplayVersion = RegKey.GetValue("DisplayVersion", "-").ToString   'Version Program
             If DisplayVersion.ToLower.StartsWith("c") Then
                 DisplayVersion = "-"
             End If
             Dim InstallDate As String
-            InstallDate = RegKey.GetValue("InstallDate").ToString   'Install Date Program
+            InstallDate = RegKey.GetValue("InstallDate", "-").ToString   'Install Date Program
             If Not RegKey.GetValue("InstallDate") Is Nothing Then
                 If InstallDate = "" Then
                     InstallDate = "-"
@@ -389,12 +412,13 @@ Public Class Uninstaler
                         ListVItem.SubItems.Add(EstimatedSize)
                         ListVItem.SubItems.Add(DisplayVersion)
                         ListVItem.SubItems.Add(InstallDate)
-                        ListVItem.SubItems.Add(Unistall)
+                        ListVItem.SubItems.Add(UninstallCommand)
                         RegKey.Close()
                     End If
                 End If
             End If
         Next
+        RegKey.Close()
     End Sub
 
 End Class

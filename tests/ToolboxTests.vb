@@ -78,25 +78,34 @@ Public Class ToolboxTests
     Public Sub UninstallerListsBothViewsAndRunsTheUninstallCommand()
         UI.Run(Sub()
                    Registry.LocalMachine.DeleteSubKeyTree("Software", False)
-                   Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "programs")
+                   Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "programs", "my.tools")
                    Dim script = Path.Combine(folder, "uninstall.cmd")
+                   Dim keys = Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH") & "/LocalMachine/software/"
                    Directory.CreateDirectory(folder)
-                   ' The uninstaller removes its program's key, as a real one does.
-                   File.WriteAllText(script, "#!/bin/sh" & vbLf & "rm -rf """ & Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH") & "/LocalMachine/software/microsoft/windows/currentversion/uninstall/alpha""" & vbLf)
+                   ' The uninstaller removes the key that its argument names, as a real one does.
+                   File.WriteAllText(script, "#!/bin/sh" & vbLf & "rm -rf """ & keys & "microsoft/windows/currentversion/uninstall/${1#/X}"" """ & keys & "wow6432node/microsoft/windows/currentversion/uninstall/$1""" & vbLf)
                    Process.Start("chmod", "+x " & script).WaitForExit()
-                   Program(Uninstall, "Alpha", "DisplayName", "Alpha App", "UnInstallString", script, "Publisher", "Alpha Corp",
+                   Program(Uninstall, "{a1}", "DisplayName", "Alpha App", "UnInstallString", script & " /X{a1}", "Publisher", "Alpha Corp",
                            "EstimatedSize", 2048, "DisplayVersion", "1.2", "InstallDate", "20240131")
+                   Program(Uninstall, "Gamma", "DisplayName", "Gamma App", "UnInstallString", Path.Combine(folder, "gamma.cmd"))
                    Program(Wow6432Node, "Beta", "DisplayName", "Beta App",
-                           "UnInstallString", Path.Combine(folder, "beta.cmd"), "Publisher", "Beta Ltd", "EstimatedSize", 10, "DisplayVersion", "3.0", "InstallDate", "20231105")
+                           "UnInstallString", """" & script & """ beta", "Publisher", "Beta Ltd", "EstimatedSize", 10, "DisplayVersion", "3.0", "InstallDate", "20231105")
+                   Program(Wow6432Node, "Delta", "DisplayName", "Delta App", "UnInstallString", Path.Combine(folder, "delta.cmd"))
                    Dim main = UI.Start()
                    UI.Raise(main.Label28, "OnClick")
                    Dim list = UI.Forms.Uninstaler.ListView1
-                   Assert.Equal({"Alpha App", "Alpha Corp", "2048 Kb", "1.2", "31-01-2024", script}, list.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))
-                   Assert.Equal({"Beta App", "Beta Ltd", "10 Kb", "3.0", "05-11-2023"}, list.Items(1).SubItems.Cast(Of ListViewItem.ListViewSubItem).Take(5).Select(Function(s) s.Text))
+                   Dim rows = list.Items.Cast(Of ListViewItem).ToDictionary(Function(li) li.Text, Function(li) li.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray())
+                   Assert.Equal({"Alpha App", "Alpha Corp", "2048 Kb", "1.2", "31-01-2024", script & " /X{a1}"}, rows("Alpha App"))
+                   Assert.Equal({"Beta App", "Beta Ltd", "10 Kb", "3.0", "05-11-2023", """" & script & """ beta"}, rows("Beta App"))
+                   ' A missing version or date is not taken from the entry before.
+                   Assert.Equal({"Gamma App", "", "-", "-", "-"}, rows("Gamma App").Take(5))
+                   Assert.Equal({"Delta App", "", "-", "-", "-"}, rows("Delta App").Take(5))
 
-                   list.Items(0).Checked = True
+                   list.Items.Cast(Of ListViewItem).First(Function(li) li.Text = "Alpha App").Checked = True
                    UI.Forms.Uninstaler.Button9.PerformClick()
-                   Assert.Equal({"Beta App"}, list.Items.Cast(Of ListViewItem).Select(Function(li) li.Text))
+                   list.Items.Cast(Of ListViewItem).First(Function(li) li.Text = "Beta App").Selected = True
+                   UI.Forms.Uninstaler.RemoveThisGameToolStripMenuItem.PerformClick()
+                   Assert.Equal({"Delta App", "Gamma App"}, list.Items.Cast(Of ListViewItem).Select(Function(li) li.Text).OrderBy(Function(t) t))
                End Sub)
     End Sub
 
