@@ -36,7 +36,7 @@ Partial Public Class Main
 #Region "Privacy Cleaner"
     Private Sub privacyclean()
         If My.Settings.firefox = True Then
-            For Each foundFile As String In My.Computer.FileSystem.GetFiles(cleanerengine.GetFirefoxFIles, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories)
+            For Each foundFile As String In My.Computer.FileSystem.GetFiles(cleanerengine.GetFirefoxFiles, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories)
                 Dim inf As New IO.FileInfo(foundFile)
                 ' Convert.ToInt32 throws OverflowException for a file of 2,147,483,648 bytes or
                 ' more. This method catches nothing, so that exception ends the whole scan.
@@ -115,10 +115,10 @@ Partial Public Class Main
 #End Region
 
     Private Sub CloseToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseToolStripMenuItem.Click
-        Dim exitt As MsgBoxResult
+        Dim reply As MsgBoxResult
         ' Asks for confirmation before Application.Exit closes all forms.
-        exitt = MsgBox("Are you Sure?", MsgBoxStyle.YesNo, "Are you Sure?")
-        If exitt = MsgBoxResult.Yes Then
+        reply = MsgBox("Are you Sure?", MsgBoxStyle.YesNo, "Are you Sure?")
+        If reply = MsgBoxResult.Yes Then
             Application.Exit()
         End If
     End Sub
@@ -314,45 +314,45 @@ Partial Public Class Main
         lvSystemRestorePoints.Items.Clear()
         ' Late-bound WMI query over the SystemRestore class in root/default. Each instance is read
         ' by property name at run time.
-        Dim foo = GetObject("winmgmts:root/default").InstancesOf("SystemRestore")
+        Dim restorePoints = GetObject("winmgmts:root/default").InstancesOf("SystemRestore")
         ' Dim row(4) creates five slots, 0 to 4. Only 0 to 3 are filled here.
         Dim row(4) As String
 
-        For Each bar In foo
+        For Each restorePoint In restorePoints
             ' CreationTime is a WMI datetime string laid out as yyyymmddHHMMSS followed by
             ' fractions and an offset. Mid is 1-based, so positions 1-4 are the year, 5-6 the
             ' month, 7-8 the day, 9-10 the hour and 11-12 the minutes. Seconds and the offset are
             ' dropped.
-            Dim ymd = Mid(bar.CreationTime, 1, 4)
-            Dim month = Mid(bar.CreationTime, 5, 2)
-            Dim day = Mid(bar.CreationTime, 7, 2)
-            Dim hour = Mid(bar.CreationTime, 9, 2)
-            Dim minutes = Mid(bar.CreationTime, 11, 2)
+            Dim year = Mid(restorePoint.CreationTime, 1, 4)
+            Dim month = Mid(restorePoint.CreationTime, 5, 2)
+            Dim day = Mid(restorePoint.CreationTime, 7, 2)
+            Dim hour = Mid(restorePoint.CreationTime, 9, 2)
+            Dim minutes = Mid(restorePoint.CreationTime, 11, 2)
             ' This gives day/month/year hour:minute, built from text and not parsed as a date.
-            Dim temp = day & "/" & month & "/" & ymd & " " & hour & ":" & minutes
-            Dim t As String
+            Dim created = day & "/" & month & "/" & year & " " & hour & ":" & minutes
+            Dim pointType As String
             ' The type arrives from WMI and is compared as text. Any code not listed here shows as
             ' "Unknown".
-            If bar.RestorePointType = "0" Then
-                t = "Application Install"
-            ElseIf bar.RestorePointType = "1" Then
-                t = "Application Uninstall"
-            ElseIf bar.RestorePointType = "7" Then
-                t = "System"
-            ElseIf bar.RestorePointType = "16" Then
-                t = "Manual"
-            ElseIf bar.RestorePointType = "18" Then
-                t = "Windows Update"
+            If restorePoint.RestorePointType = "0" Then
+                pointType = "Application Install"
+            ElseIf restorePoint.RestorePointType = "1" Then
+                pointType = "Application Uninstall"
+            ElseIf restorePoint.RestorePointType = "7" Then
+                pointType = "System"
+            ElseIf restorePoint.RestorePointType = "16" Then
+                pointType = "Manual"
+            ElseIf restorePoint.RestorePointType = "18" Then
+                pointType = "Windows Update"
             Else
-                t = "Unknown"
+                pointType = "Unknown"
             End If
 
             ' Column 0 holds SequenceNumber, and Button5_Click reads it back from item.Text as the
             ' index to remove.
-            row(0) = bar.SequenceNumber()
-            row(1) = bar.Description
-            row(2) = t
-            row(3) = temp
+            row(0) = restorePoint.SequenceNumber()
+            row(1) = restorePoint.Description
+            row(2) = pointType
+            row(3) = created
             Dim listitem As New ListViewItem(row)
             lvSystemRestorePoints.Items.Add(listitem)
         Next
@@ -374,7 +374,7 @@ Partial Public Class Main
         End Try
         If My.Settings.firefox = True Then
             Try
-                cleanerengine.delFireFox()
+                cleanerengine.DelFirefox()
             Catch ex As Exception
 
             End Try
@@ -405,8 +405,8 @@ Partial Public Class Main
                     ' CInt throws if the first column is not numeric. The Catch then reports it,
                     ' and the loop moves on to the next selected item.
                     rp = CInt(item.Text)
-                    Dim aa As Integer = SRRemoveRestorePoint(rp)
-                    If aa <> 0 Then Throw New ComponentModel.Win32Exception(aa)
+                    Dim result As Integer = SRRemoveRestorePoint(rp)
+                    If result <> 0 Then Throw New ComponentModel.Win32Exception(result)
                     MsgBox("Selected Restore Point was removed!", MsgBoxStyle.Information)
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
