@@ -14,7 +14,7 @@ Module cleanerengine
         End Get
     End Property
 
-    Public Function GetFirefoxFIles() As String
+    Public Function GetFirefoxFiles() As String
         Return LocalAppData & "\Mozilla\Firefox\Profiles"
     End Function
 
@@ -51,8 +51,8 @@ Module cleanerengine
         DelAll(GetCookiesFiles)
     End Sub
 
-    Public Sub delFireFox()
-        DelAll(GetFirefoxFIles)
+    Public Sub DelFirefox()
+        DelAll(GetFirefoxFiles)
     End Sub
 
     Public Sub DelGoogleChrome()
