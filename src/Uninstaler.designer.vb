@@ -32,7 +32,7 @@ Partial Class Uninstaler
         Me.Button17 = New System.Windows.Forms.Button()
         Me.AppTitle = New System.Windows.Forms.Label()
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.RemoveThisGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.UninstallToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.RefreshToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
@@ -136,15 +136,15 @@ Partial Class Uninstaler
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RemoveThisGameToolStripMenuItem, Me.ToolStripSeparator2, Me.RefreshToolStripMenuItem, Me.ToolStripSeparator1, Me.SearchOnlineToolStripMenuItem, Me.ToolStripSeparator3})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.UninstallToolStripMenuItem, Me.ToolStripSeparator2, Me.RefreshToolStripMenuItem, Me.ToolStripSeparator1, Me.SearchOnlineToolStripMenuItem, Me.ToolStripSeparator3})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         Me.ContextMenuStrip1.Size = New System.Drawing.Size(148, 88)
         '
-        'RemoveThisGameToolStripMenuItem
+        'UninstallToolStripMenuItem
         '
-        Me.RemoveThisGameToolStripMenuItem.Name = "RemoveThisGameToolStripMenuItem"
-        Me.RemoveThisGameToolStripMenuItem.Size = New System.Drawing.Size(147, 22)
-        Me.RemoveThisGameToolStripMenuItem.Text = "Uninstall"
+        Me.UninstallToolStripMenuItem.Name = "UninstallToolStripMenuItem"
+        Me.UninstallToolStripMenuItem.Size = New System.Drawing.Size(147, 22)
+        Me.UninstallToolStripMenuItem.Text = "Uninstall"
         '
         'ToolStripSeparator2
         '
@@ -257,7 +257,7 @@ Partial Class Uninstaler
     Friend WithEvents Button17 As System.Windows.Forms.Button
     Friend WithEvents AppTitle As System.Windows.Forms.Label
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents RemoveThisGameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UninstallToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents RefreshToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator

@@ -8,20 +8,20 @@ Imports System.IO
 Public Class Uninstaler
 
     Dim RegKey As RegistryKey
-    Dim IconHwnd As IntPtr
+    Dim IconHandle As IntPtr
     Dim DisplayName As String
-    Dim Unistall As String
+    Dim UninstallPath As String
     Dim Publisher As String
-    Dim GetFileIcon As String
+    Dim IconLocation As String
     Dim InstallDir As String
     Dim DisplayIcon As String
-    Dim UnwantedFiles As String
+    Dim SystemComponent As String
     Dim RegPath As String = "Software\Microsoft\Windows\CurrentVersion\Uninstall"
     ''' <summary>
     ''' The Wow6432Node list holds 32-bit programs on 64-bit Windows. Both lists are scanned into
     ''' the same view.
     ''' </summary>
-    Dim RegPath2 As String = "SOFTWARE\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall"
+    Dim Wow6432RegPath As String = "SOFTWARE\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall"
     Dim ListVItem As ListViewItem
     ''' <summary>
     ''' An uninstall command's program and arguments: the program is a quoted path, or a path up to
@@ -29,7 +29,7 @@ Public Class Uninstaler
     ''' </summary>
     Dim CommandParts As New Regex("^(?:""(?<file>[^""]*)""|(?<file>[^""]+?\.\w{3})(?=\s|$)|(?<file>.*))\s*(?<args>.*)$")
     Dim UninstallCommand As String
-    Dim checkfile As String
+    Dim AfterFirstDot As String
 
     Dim drag As Boolean
     Dim mousex As Integer
@@ -57,9 +57,9 @@ Public Class Uninstaler
     ''' Installed programs are listed from the native uninstall list first, then from the
     ''' Wow6432Node one.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        unin1()
-        unin2()
+    Private Sub Uninstaler_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ListPrograms()
+        ListWow6432Programs()
     End Sub
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         If ListView1.CheckedItems.Count > 0 Then
@@ -89,8 +89,8 @@ Public Class Uninstaler
             ' image keys do not pile up.
             ListView1.Items.Clear()
             ImageList1.Images.Clear()
-            unin1()
-            unin2()
+            ListPrograms()
+            ListWow6432Programs()
         End If
     End Sub
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
@@ -99,7 +99,7 @@ Public Class Uninstaler
     Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
         Me.Close()
     End Sub
-    Private Sub RemoveThisGameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveThisGameToolStripMenuItem.Click
+    Private Sub UninstallToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UninstallToolStripMenuItem.Click
         ' Acts on the selected row, not the checked ones. MultiSelect is off, so there is at most
         ' one.
         If ListView1.SelectedItems.Count > 0 Then
@@ -121,15 +121,15 @@ Public Class Uninstaler
             uninstallProcess.WaitForExit()
             ListView1.Items.Clear()
             ImageList1.Images.Clear()
-            unin1()
-            unin2()
+            ListPrograms()
+            ListWow6432Programs()
         End If
     End Sub
     Private Sub RefreshToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshToolStripMenuItem.Click
         ListView1.Items.Clear()
         ImageList1.Images.Clear()
-        unin1()
-        unin2()
+        ListPrograms()
+        ListWow6432Programs()
     End Sub
     Private Sub SearchOnlineToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchOnlineToolStripMenuItem.Click
         If ListView1.SelectedItems.Count > 0 Then
@@ -137,7 +137,7 @@ Public Class Uninstaler
             Process.Start("https://www.google.pt/search?q=" & Uri.EscapeDataString(ListView1.SelectedItems(0).SubItems(0).Text))
         End If
     End Sub
-    Private Sub unin1()
+    Private Sub ListPrograms()
         ' A failing statement is skipped and the next one runs, so one malformed uninstall entry
         ' does not stop the scan.
         On Error Resume Next
@@ -150,35 +150,33 @@ Public Class Uninstaler
             DisplayName = String.Empty
             RegKey = Registry.LocalMachine.OpenSubKey(RegPath & "\" & sk, False)
             DisplayName = RegKey.GetValue("DisplayName", String.Empty).ToString
-            Unistall = RegKey.GetValue("UnInstallString", String.Empty).ToString
-            UninstallCommand = Unistall
-            UnwantedFiles = RegKey.GetValue("SystemComponent", String.Empty).ToString
-            If Unistall.Length > 0 Then
+            UninstallPath = RegKey.GetValue("UnInstallString", String.Empty).ToString
+            UninstallCommand = UninstallPath
+            SystemComponent = RegKey.GetValue("SystemComponent", String.Empty).ToString
+            If UninstallPath.Length > 0 Then
                 ' A string containing a brace is not read as a file path. The icon comes from
                 ' DisplayIcon or from a guessed exe in InstallLocation instead.
-                If Not Unistall.Contains("{") Then
-                    Dim tx As String
-                    If Unistall.StartsWith("Run") Then
-                        tx = Unistall.Remove(0, Unistall.IndexOf(""""))
-                        Unistall = tx
+                If Not UninstallPath.Contains("{") Then
+                    If UninstallPath.StartsWith("Run") Then
+                        UninstallPath = UninstallPath.Remove(0, UninstallPath.IndexOf(""""))
                     End If
                     ' Text after the first dot. If it starts with a digit, or the string mentions
                     ' Microsoft.NET, the string is kept whole instead of being cut at the
                     ' extension.
-                    checkfile = Unistall.Remove(0, Unistall.IndexOf(".") + 1)
-                    If Unistall.Contains("Microsoft.NET") Or Char.IsDigit(CChar(checkfile.Substring(0, 1))) Then
+                    AfterFirstDot = UninstallPath.Remove(0, UninstallPath.IndexOf(".") + 1)
+                    If UninstallPath.Contains("Microsoft.NET") Or Char.IsDigit(CChar(AfterFirstDot.Substring(0, 1))) Then
                         DisplayIcon = RegKey.GetValue("DisplayIcon", String.Empty).ToString
                         If DisplayIcon.Length > 0 Then
                             If File.Exists(DisplayIcon) Then
                                 ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(DisplayIcon))
                             End If
                         Else
-                            ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(Unistall))
+                            ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(UninstallPath))
                         End If
                     Else
-                        Unistall = CommandParts.Match(Unistall).Groups("file").Value
-                        If File.Exists(Unistall) Then
-                            ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(Unistall))
+                        UninstallPath = CommandParts.Match(UninstallPath).Groups("file").Value
+                        If File.Exists(UninstallPath) Then
+                            ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(UninstallPath))
                         End If
                     End If
                 Else
@@ -206,32 +204,31 @@ Public Class Uninstaler
             End If
             Publisher = RegKey.GetValue("Publisher", String.Empty).ToString
             If Publisher.Length = 0 Then
-                If Unistall.Length > 0 Then
-                    If File.Exists(Unistall) Then
-                        Dim fileVersionInfo As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(Unistall)
+                If UninstallPath.Length > 0 Then
+                    If File.Exists(UninstallPath) Then
+                        Dim fileVersionInfo As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(UninstallPath)
                         Publisher = fileVersionInfo.CompanyName  'File Company
                     End If
                 End If
             End If
-            GetFileIcon = RegKey.GetValue("DisplayIcon", String.Empty).ToString
-            If GetFileIcon.Length > 0 Then
-                If Not GetFileIcon.Contains(",") Then
-                    If File.Exists(GetFileIcon) Then
-                        ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(GetFileIcon))
+            IconLocation = RegKey.GetValue("DisplayIcon", String.Empty).ToString
+            If IconLocation.Length > 0 Then
+                If Not IconLocation.Contains(",") Then
+                    If File.Exists(IconLocation) Then
+                        ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(IconLocation))
                     End If
                 Else
                     ' DisplayIcon in "path,index" form. For example, "C:\App\app.exe",0 in quotes
                     ' gives index 0 and path C:\App\app.exe once the quotes are trimmed.
-                    Dim l As Integer = GetFileIcon.Length
-                    Dim i As Integer
-                    i = CInt(GetFileIcon.Remove(0, GetFileIcon.IndexOf(",") + 1))
-                    Dim x As String
-                    x = GetFileIcon.Remove(GetFileIcon.IndexOf(","), l - GetFileIcon.IndexOf(","))
-                    x = x.Trim(""""c)
-                    IconHwnd = SafeNativeMethods.ExtractIcon(0, x, i)
-                    Dim i2 As Icon = System.Drawing.Icon.FromHandle(IconHwnd)
-                    ImageList1.Images.Add(DisplayName, i2.ToBitmap)
-                    SafeNativeMethods.DestroyIcon(IconHwnd)
+                    Dim iconIndex As Integer
+                    iconIndex = CInt(IconLocation.Remove(0, IconLocation.IndexOf(",") + 1))
+                    Dim iconFile As String
+                    iconFile = IconLocation.Remove(IconLocation.IndexOf(","), IconLocation.Length - IconLocation.IndexOf(","))
+                    iconFile = iconFile.Trim(""""c)
+                    IconHandle = SafeNativeMethods.ExtractIcon(0, iconFile, iconIndex)
+                    Dim programIcon As Icon = System.Drawing.Icon.FromHandle(IconHandle)
+                    ImageList1.Images.Add(DisplayName, programIcon.ToBitmap)
+                    SafeNativeMethods.DestroyIcon(IconHandle)
                 End If
             End If
             Dim EstimatedSize As String
@@ -270,8 +267,8 @@ Public Class Uninstaler
             Else
                 ' Any SystemComponent value, even "0", gives a non-empty string and leaves the
                 ' entry out. Only entries with no such value are listed.
-                If DisplayName <> String.Empty And Unistall <> String.Empty And UnwantedFiles.Length = 0 Then
-                    If Not Unistall.Contains("$") Then
+                If DisplayName <> String.Empty And UninstallPath <> String.Empty And SystemComponent.Length = 0 Then
+                    If Not UninstallPath.Contains("$") Then
                         ' The item text is also its image key, which matches the key used for
                         ' ImageList1 above, so the row shows that icon.
                         ListVItem = ListView1.Items.Add(DisplayName, DisplayName)
@@ -290,43 +287,41 @@ Public Class Uninstaler
         RegKey.Close()
     End Sub
     ''' <summary>
-    ''' Same scan as unin1 but over RegPath2. Changes to one belong in both.
+    ''' Same scan as ListPrograms but over Wow6432RegPath. Changes to one belong in both.
     ''' </summary>
-    Private Sub unin2()
+    Private Sub ListWow6432Programs()
         On Error Resume Next
         ListVItem = New ListViewItem
-        RegKey = Registry.LocalMachine.OpenSubKey(RegPath2, False)
+        RegKey = Registry.LocalMachine.OpenSubKey(Wow6432RegPath, False)
         For Each sk As String In RegKey.GetSubKeyNames
             ' Closes the list's key on the first pass and the previous entry's key after it. A
             ' key that fails to open leaves no name, so the previous entry is not listed again.
             RegKey.Close()
             DisplayName = String.Empty
-            RegKey = Registry.LocalMachine.OpenSubKey(RegPath2 & "\" & sk, False)
+            RegKey = Registry.LocalMachine.OpenSubKey(Wow6432RegPath & "\" & sk, False)
             DisplayName = RegKey.GetValue("DisplayName", String.Empty).ToString
-            Unistall = RegKey.GetValue("UnInstallString", String.Empty).ToString
-            UninstallCommand = Unistall
-            UnwantedFiles = RegKey.GetValue("SystemComponent", String.Empty).ToString
-            If Unistall.Length > 0 Then
-                If Not Unistall.Contains("{") Then
-                    Dim tx As String
-                    If Unistall.StartsWith("Run") Then
-                        tx = Unistall.Remove(0, Unistall.IndexOf(""""))
-                        Unistall = tx
+            UninstallPath = RegKey.GetValue("UnInstallString", String.Empty).ToString
+            UninstallCommand = UninstallPath
+            SystemComponent = RegKey.GetValue("SystemComponent", String.Empty).ToString
+            If UninstallPath.Length > 0 Then
+                If Not UninstallPath.Contains("{") Then
+                    If UninstallPath.StartsWith("Run") Then
+                        UninstallPath = UninstallPath.Remove(0, UninstallPath.IndexOf(""""))
                     End If
-                    checkfile = Unistall.Remove(0, Unistall.IndexOf(".") + 1)
-                    If Unistall.Contains("Microsoft.NET") Or Char.IsDigit(CChar(checkfile.Substring(0, 1))) Then
+                    AfterFirstDot = UninstallPath.Remove(0, UninstallPath.IndexOf(".") + 1)
+                    If UninstallPath.Contains("Microsoft.NET") Or Char.IsDigit(CChar(AfterFirstDot.Substring(0, 1))) Then
                         DisplayIcon = RegKey.GetValue("DisplayIcon", String.Empty).ToString
                         If DisplayIcon.Length > 0 Then
                             If File.Exists(DisplayIcon) Then
                                 ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(DisplayIcon))
                             End If
                         Else
-                            ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(Unistall))
+                            ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(UninstallPath))
                         End If
                     Else
-                        Unistall = CommandParts.Match(Unistall).Groups("file").Value
-                        If File.Exists(Unistall) Then
-                            ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(Unistall))
+                        UninstallPath = CommandParts.Match(UninstallPath).Groups("file").Value
+                        If File.Exists(UninstallPath) Then
+                            ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(UninstallPath))
                         End If
                     End If
                 Else
@@ -351,30 +346,29 @@ Public Class Uninstaler
             End If
             Publisher = RegKey.GetValue("Publisher", String.Empty).ToString
             If Publisher.Length = 0 Then
-                If Unistall.Length > 0 Then
-                    If File.Exists(Unistall) Then
-                        Dim fileVersionInfo As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(Unistall)
+                If UninstallPath.Length > 0 Then
+                    If File.Exists(UninstallPath) Then
+                        Dim fileVersionInfo As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(UninstallPath)
                         Publisher = fileVersionInfo.CompanyName  'File Company
                     End If
                 End If
             End If
-            GetFileIcon = RegKey.GetValue("DisplayIcon", String.Empty).ToString
-            If GetFileIcon.Length > 0 Then
-                If Not GetFileIcon.Contains(",") Then
-                    If File.Exists(GetFileIcon) Then
-                        ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(GetFileIcon))
+            IconLocation = RegKey.GetValue("DisplayIcon", String.Empty).ToString
+            If IconLocation.Length > 0 Then
+                If Not IconLocation.Contains(",") Then
+                    If File.Exists(IconLocation) Then
+                        ImageList1.Images.Add(DisplayName, System.Drawing.Icon.ExtractAssociatedIcon(IconLocation))
                     End If
                 Else
-                    Dim l As Integer = GetFileIcon.Length
-                    Dim i As Integer
-                    i = CInt(GetFileIcon.Remove(0, GetFileIcon.IndexOf(",") + 1))
-                    Dim x As String
-                    x = GetFileIcon.Remove(GetFileIcon.IndexOf(","), l - GetFileIcon.IndexOf(","))
-                    x = x.Trim(""""c)
-                    IconHwnd = SafeNativeMethods.ExtractIcon(0, x, i)
-                    Dim i2 As Icon = System.Drawing.Icon.FromHandle(IconHwnd)
-                    ImageList1.Images.Add(DisplayName, i2.ToBitmap)
-                    SafeNativeMethods.DestroyIcon(IconHwnd)
+                    Dim iconIndex As Integer
+                    iconIndex = CInt(IconLocation.Remove(0, IconLocation.IndexOf(",") + 1))
+                    Dim iconFile As String
+                    iconFile = IconLocation.Remove(IconLocation.IndexOf(","), IconLocation.Length - IconLocation.IndexOf(","))
+                    iconFile = iconFile.Trim(""""c)
+                    IconHandle = SafeNativeMethods.ExtractIcon(0, iconFile, iconIndex)
+                    Dim programIcon As Icon = System.Drawing.Icon.FromHandle(IconHandle)
+                    ImageList1.Images.Add(DisplayName, programIcon.ToBitmap)
+                    SafeNativeMethods.DestroyIcon(IconHandle)
                 End If
             End If
             Dim EstimatedSize As String
@@ -405,8 +399,8 @@ Public Class Uninstaler
             If DisplayName.StartsWith("Security Update") Or DisplayName.StartsWith("Update for Microsoft") Or DisplayName.StartsWith("Service Pack") Then
                 RegKey.Close()
             Else
-                If DisplayName <> String.Empty And Unistall <> String.Empty And UnwantedFiles.Length = 0 Then
-                    If Not Unistall.Contains("$") Then
+                If DisplayName <> String.Empty And UninstallPath <> String.Empty And SystemComponent.Length = 0 Then
+                    If Not UninstallPath.Contains("$") Then
                         ListVItem = ListView1.Items.Add(DisplayName, DisplayName)
                         ListVItem.SubItems.Add(Publisher)
                         ListVItem.SubItems.Add(EstimatedSize)

@@ -104,7 +104,7 @@ Public Class ToolboxTests
                    list.Items.Cast(Of ListViewItem).First(Function(li) li.Text = "Alpha App").Checked = True
                    UI.Forms.Uninstaler.Button9.PerformClick()
                    list.Items.Cast(Of ListViewItem).First(Function(li) li.Text = "Beta App").Selected = True
-                   UI.Forms.Uninstaler.RemoveThisGameToolStripMenuItem.PerformClick()
+                   UI.Forms.Uninstaler.UninstallToolStripMenuItem.PerformClick()
                    Assert.Equal({"Delta App", "Gamma App"}, list.Items.Cast(Of ListViewItem).Select(Function(li) li.Text).OrderBy(Function(t) t))
                End Sub)
     End Sub
